@@ -19,7 +19,6 @@ Public Module Holders
     Public Function StartHolder(folder As String) As Process
         Dim program = Path.Combine(folder, "hold" & Guid.NewGuid().ToString("N").Substring(0, 8))
         File.Copy("/bin/sleep", program)
-        Process.Start("chmod", "+x " & program).WaitForExit()
         Return Process.Start(program, "60")
     End Function
 
