@@ -125,7 +125,7 @@ Public Class Form1
                     yxname = Replace(Replace(files(i).Substring(files(i).LastIndexOf("\")), "\", ""), vbCrLf, "")
                     ' Every exe image under that folder tree is ended, together with its child
                     ' processes.
-                    Call Shell("cmd /c %SystemRoot%\system32\taskkill /f /t /im """ & yxname & """", 0)
+                    Call Shell("cmd /c %SystemRoot%\system32\taskkill /f /t /im """ & yxname & """", 0, True)
                 Next
                 ' The pause gives the killed processes time to release the file before it is
                 ' overwritten.
@@ -141,7 +141,8 @@ Public Class Form1
 
             Call Shell("cmd /c %SystemRoot%\system32\taskkill /f /t /im adb.exe&%SystemRoot%\system32\taskkill /f /t /im 360MobileMgr.exe&%SystemRoot%\system32\taskkill /f /t /im ComputerZ_CN.exe&%SystemRoot%\system32\taskkill /f /t /im """ & PID & """", 0)
             Me.Close()
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         Button2.Enabled = True
         Me.Close()
@@ -172,7 +173,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click
-        If Me.TextBox1.Text <> "" Then
+        If DSAPI.字串提取.提取中间文本(Me.TextBox1.Text, "所在路径：", vbCrLf, "", 0).LastIndexOf("\") > 0 Then
             Process.Start(DSAPI.字串提取.提取中间文本(Me.TextBox1.Text, "所在路径：", vbCrLf, "", 0).Substring(0, DSAPI.字串提取.提取中间文本(Me.TextBox1.Text, "所在路径：", vbCrLf, "", 0).LastIndexOf("\")))
             Me.Location = New Point(SystemInformation.WorkingArea.Width - Me.Width, SystemInformation.WorkingArea.Height - Me.Height)
         End If
