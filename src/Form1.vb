@@ -6,7 +6,7 @@ Public Class Form1
         Boo_FileExist = File.Exists(Str_File)
     End Function
 
-    Dim PID As String
+    Dim HolderImageName As String
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         TextBox1.Text = "正在查询占用adb端口的应用……"
 
@@ -51,9 +51,7 @@ Public Class Form1
                 End If
                 If Not PidCmd.Contains(Environment.CurrentDirectory) Then
 
-                    ' PID holds the image name (for example "foo.exe"), not the number, because it
-                    ' is passed to taskkill /im.
-                    Me.Invoke(Sub() PID = ProcessName)
+                    Me.Invoke(Sub() HolderImageName = ProcessName)
 
                 End If
                 Exit Sub
@@ -139,7 +137,7 @@ Public Class Form1
                 End If
             End If
 
-            Call Shell("cmd /c %SystemRoot%\system32\taskkill /f /t /im adb.exe&%SystemRoot%\system32\taskkill /f /t /im 360MobileMgr.exe&%SystemRoot%\system32\taskkill /f /t /im ComputerZ_CN.exe&%SystemRoot%\system32\taskkill /f /t /im """ & PID & """", 0)
+            Call Shell("cmd /c %SystemRoot%\system32\taskkill /f /t /im adb.exe&%SystemRoot%\system32\taskkill /f /t /im 360MobileMgr.exe&%SystemRoot%\system32\taskkill /f /t /im ComputerZ_CN.exe&%SystemRoot%\system32\taskkill /f /t /im """ & HolderImageName & """", 0)
             Me.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -162,7 +160,7 @@ Public Class Form1
                 Call Shell("cmd /c ping -n 5 127.1>nul&%SystemRoot%\system32\taskkill /f /t /pid " & idnum, 0)
             End If
 
-            Call Shell("cmd /c %SystemRoot%\system32\taskkill /f /t /im adb.exe&%SystemRoot%\system32\taskkill /f /t /im 360MobileMgr.exe&%SystemRoot%\system32\taskkill /f /t /im ComputerZ_CN.exe&%SystemRoot%\system32\taskkill /f /t /im """ & PID & """", 0)
+            Call Shell("cmd /c %SystemRoot%\system32\taskkill /f /t /im adb.exe&%SystemRoot%\system32\taskkill /f /t /im 360MobileMgr.exe&%SystemRoot%\system32\taskkill /f /t /im ComputerZ_CN.exe&%SystemRoot%\system32\taskkill /f /t /im """ & HolderImageName & """", 0)
 
         Catch
 
