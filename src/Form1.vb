@@ -28,28 +28,28 @@ Public Class Form1
             If zyid <> "" Then
                 Dim Myprocess As Process
                 Dim ProcessName As String
-                Dim PidCmd As String
+                Dim ProcessPath As String
                 Dim Message As String
 
                 '带扩展名后的进程名称
                 Myprocess = System.Diagnostics.Process.GetProcessById(CInt(zyid))
                 ProcessName = Myprocess.ProcessName & ".exe"
-                PidCmd = Myprocess.MainModule.FileName.ToString
+                ProcessPath = Myprocess.MainModule.FileName
                 ' The three labels here are parsed back out of TextBox1 by all three buttons, so
                 ' their wording must stay identical.
-                Message = ("占用ADB端口进程PID为：" & zyid & vbCrLf & "占用ADB端口进程名称为：" & Myprocess.ProcessName & ".exe" & vbCrLf & "占用ADB端口进程所在路径：" & Myprocess.MainModule.FileName.ToString & vbCrLf)
+                Message = "占用ADB端口进程PID为：" & zyid & vbCrLf & "占用ADB端口进程名称为：" & ProcessName & vbCrLf & "占用ADB端口进程所在路径：" & ProcessPath & vbCrLf
                 ' If the holder runs from this tool's own folder, the text box is left untouched.
                 ' Timer1 then ends the process three seconds later.
-                If PidCmd.Contains(Environment.CurrentDirectory) Then
+                If ProcessPath.Contains(Environment.CurrentDirectory) Then
 
                     Exit Sub
                 End If
-                If Not PidCmd.Contains(Environment.CurrentDirectory) Then
+                If Not ProcessPath.Contains(Environment.CurrentDirectory) Then
 
                     Me.Invoke(Sub() TextBox1.Text = Message)
 
                 End If
-                If Not PidCmd.Contains(Environment.CurrentDirectory) Then
+                If Not ProcessPath.Contains(Environment.CurrentDirectory) Then
 
                     Me.Invoke(Sub() HolderImageName = ProcessName)
 
