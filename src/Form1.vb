@@ -77,7 +77,7 @@ Public Class Form1
                 Dim ext As String = file.Substring(file.LastIndexOf(".") + 1)
                 ' This is a substring test against the pattern. For "tool.exe" the tail "exe" is
                 ' found in "*.exe" at index 2.
-                If extension.IndexOf(file.Substring(file.LastIndexOf(".") + 1)) > -1 Then
+                If extension.IndexOf(ext) > -1 Then
                     Dim fl As New FileInfo(file)
                     alst.Add(fl.FullName)
                 End If
