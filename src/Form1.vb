@@ -13,8 +13,6 @@ Public Class Form1
     End Sub
 
 
-    Dim zyid As String = ""
-
     Private Sub zy(zyid As String)
         '-------------------占用adb端口的pid-------------------------------
         Try
