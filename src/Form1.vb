@@ -150,7 +150,7 @@ Public Class Form1
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Try
 
-            Dim idtext As String = DSAPI.字串提取.提取中间文本(Me.TextBox1.Text, "占用ADB端口进程PID为：", vbCrLf, "", 0)
+            Dim idtext As String = DSAPI.字串提取.提取中间文本(Me.TextBox1.Text, "占用ADB端口进程PID为：", vbCrLf, "", False)
             Dim idnum As Integer
             If Integer.TryParse(idtext, idnum) Then
                 ' The ping takes about four seconds before the kill. Shell does not wait for it,
@@ -169,8 +169,8 @@ Public Class Form1
     End Sub
 
     Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click
-        If DSAPI.字串提取.提取中间文本(Me.TextBox1.Text, "所在路径：", vbCrLf, "", 0).LastIndexOf("\") > 0 Then
-            Process.Start(DSAPI.字串提取.提取中间文本(Me.TextBox1.Text, "所在路径：", vbCrLf, "", 0).Substring(0, DSAPI.字串提取.提取中间文本(Me.TextBox1.Text, "所在路径：", vbCrLf, "", 0).LastIndexOf("\")))
+        If DSAPI.字串提取.提取中间文本(Me.TextBox1.Text, "所在路径：", vbCrLf, "", False).LastIndexOf("\") > 0 Then
+            Process.Start(DSAPI.字串提取.提取中间文本(Me.TextBox1.Text, "所在路径：", vbCrLf, "", False).Substring(0, DSAPI.字串提取.提取中间文本(Me.TextBox1.Text, "所在路径：", vbCrLf, "", False).LastIndexOf("\")))
             Me.Location = New Point(SystemInformation.WorkingArea.Width - Me.Width, SystemInformation.WorkingArea.Height - Me.Height)
         End If
 
