@@ -187,17 +187,17 @@ Public Class Form1
 
 
     Private Sub Form1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        Dim buan As String = ""
-        If Boo_FileExist((Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\aztpconfig\adbport-occupy.ini")) Then
+        Dim iniText As String = ""
+        If Boo_FileExist(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\aztpconfig\adbport-occupy.ini") Then
             Dim filestream = New FileStream(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) + "\aztpconfig\adbport-occupy.ini", FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             Dim br = New StreamReader(filestream, System.Text.Encoding.Default)
-            buan = br.ReadToEnd()
+            iniText = br.ReadToEnd()
 
             filestream.Close()
         End If
         ' The settings file content, with every "zy" removed, is taken as the PID of the port
         ' holder. A missing or empty file gives "", which ends this process.
-        zy(Replace(buan, "zy", ""))
+        zy(Replace(iniText, "zy", ""))
         Me.Location = New Point(SystemInformation.WorkingArea.Width - Me.Width, SystemInformation.WorkingArea.Height - Me.Height)
         Timer1.Enabled = True
 
